@@ -12,7 +12,7 @@ Public Class plansza
     Dim memfot(0 To 20) As Integer
     Dim memklik(0 To 2) As Integer
     Dim nrklik As Integer = 0
-    Dim sciezka As String = CurDir() + "\foto"
+    Dim sciezka As String = CurDir() + "/foto"
     Dim pola() As Integer = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10}
     Dim stanbut(0 To 20) As Boolean
     Dim czas1 As New Timer
@@ -143,6 +143,7 @@ Public Class plansza
             przycisk(ii + 1).Image = Image.FromFile(sciezka + "/tlo.jpg")
         Next
         punkty = 500
+        nrklik = 0
         Form1.Label2.Text = "500"
         czy_obrot = True
         ' Easy mode shows every picture but leaves stanbut false, so the cards remain clickable.
