@@ -16,13 +16,13 @@ Public Class GameTests
                     okno.StartToolStripMenuItem.PerformClick()
                     Kliknij(okno, 1)
                     okno.StartToolStripMenuItem.PerformClick()
-                    Assert.All(Twarze(okno), Sub(t) Assert.Equal(Plik("tlo"), t))
+                    Assert.Equal(Enumerable.Repeat(Plik("tlo"), 20), Twarze(okno))
                     Assert.Equal("500", okno.Label2.Text)
 
                     okno.ŁatwyToolStripMenuItem.PerformClick()
                     okno.StartToolStripMenuItem.PerformClick()
                     Dim odkryte = Twarze(okno)
-                    Assert.All(Enumerable.Range(1, 10), Sub(n) Assert.Equal(2, odkryte.Count(Function(t) t = Plik("fot_" & n))))
+                    Assert.All(Enumerable.Range(1, 10).Select(Function(n) Plik("fot_" & n)), Sub(g) Assert.Equal(2, odkryte.Count(Function(t) t = g)))
                     ' The card turned before Start must not pair with a card of the new board.
                     Kliknij(okno, Array.FindIndex(odkryte, Function(t) t <> odkryte(0)) + 1)
                     Assert.Equal("500", okno.Label2.Text)
