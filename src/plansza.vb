@@ -69,6 +69,7 @@ Public Class plansza
                 If przycisk(ii).Focused = True Then
                     ' A face-up card is ignored, so one card cannot be picked twice for a pair.
                     If stanbut(ii - 1) = False Then
+                        przycisk(ii).Image.Dispose()
                         przycisk(ii).Image = Image.FromFile(sciezka + "/fot_" + memfot(ii - 1).ToString() + ".jpg")
                         stanbut(ii - 1) = True
                         memklik(nrklik) = (ii - 1)
@@ -140,22 +141,27 @@ Public Class plansza
             stanbut(ii) = False
         Next
         For ii = 0 To 19
+            przycisk(ii + 1).Image.Dispose()
             przycisk(ii + 1).Image = Image.FromFile(sciezka + "/tlo.jpg")
         Next
         punkty = 500
         nrklik = 0
+        czas1.Enabled = False
         Form1.Label2.Text = "500"
         czy_obrot = True
         ' Easy mode shows every picture but leaves stanbut false, so the cards remain clickable.
         If Form1.ŁatwyToolStripMenuItem.Checked Then
             For ii = 0 To 19
+                przycisk(ii + 1).Image.Dispose()
                 przycisk(ii + 1).Image = Image.FromFile(sciezka + "/fot_" + memfot(ii).ToString() + ".jpg")
             Next
         End If
     End Sub
     Sub opoznienie()
         czas1.Enabled = False
+        przycisk(memklik(0) + 1).Image.Dispose()
         przycisk(memklik(0) + 1).Image = Image.FromFile(sciezka + "/tlo.jpg")
+        przycisk(memklik(1) + 1).Image.Dispose()
         przycisk(memklik(1) + 1).Image = Image.FromFile(sciezka + "/tlo.jpg")
         czy_obrot = True
     End Sub

@@ -24,8 +24,17 @@ Public Class GameTests
                     Dim odkryte = Twarze(okno)
                     Assert.All(Enumerable.Range(1, 10).Select(Function(n) Plik("fot_" & n)), Sub(g) Assert.Equal(2, odkryte.Count(Function(t) t = g)))
                     ' The card turned before Start must not pair with a card of the new board.
-                    Kliknij(okno, Array.FindIndex(odkryte, Function(t) t <> odkryte(0)) + 1)
+                    Dim inna = Array.FindIndex(odkryte, Function(t) t <> odkryte(0)) + 1
+                    Kliknij(okno, inna)
                     Assert.Equal("500", okno.Label2.Text)
+
+                    ' Start while a wrong pair waits to turn back: the old timer must not hide a new card.
+                    Kliknij(okno, Array.FindIndex(odkryte, Function(t) t <> odkryte(inna - 1)) + 1)
+                    okno.StartToolStripMenuItem.PerformClick()
+                    Dim pierwsza = Szarosc(Karta(okno, 1).Image)
+                    Kliknij(okno, 1)
+                    Czekaj(3, Function() Szarosc(Karta(okno, 1).Image) <> pierwsza)
+                    Assert.Equal(pierwsza, Szarosc(Karta(okno, 1).Image))
                 End Sub)
     End Sub
 
@@ -49,11 +58,7 @@ Public Class GameTests
                     Assert.Equal(odkryte(c - 1), Szarosc(Karta(okno, c).Image))
 
                     Dim tlo = Plik("tlo")
-                    Dim koniec = DateTime.Now.AddSeconds(6)
-                    Do While Szarosc(Karta(okno, d).Image) <> tlo AndAlso DateTime.Now < koniec
-                        Application.DoEvents()
-                        Threading.Thread.Sleep(20)
-                    Loop
+                    Czekaj(6, Function() Szarosc(Karta(okno, d).Image) = tlo)
                     Assert.Equal(New Integer() {odkryte(0), odkryte(0), tlo, tlo},
                                  {1, para, c, d}.Select(Function(k) Szarosc(Karta(okno, k).Image)))
                 End Sub)
@@ -99,6 +104,15 @@ Public Class GameTests
         Finally
             okno.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Lets the form's timers run until the condition holds or the seconds pass.</summary>
+    Private Shared Sub Czekaj(sekundy As Integer, warunek As Func(Of Boolean))
+        Dim koniec = DateTime.Now.AddSeconds(sekundy)
+        Do Until warunek() OrElse DateTime.Now > koniec
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
     End Sub
 
     Private Shared Function Karta(okno As Form, k As Integer) As Button
