@@ -28,8 +28,8 @@ Public Class GameTests
                     Kliknij(okno, inna)
                     Assert.Equal("500", okno.Label2.Text)
 
-                    ' Start while a wrong pair waits to turn back: the old timer must not hide a new card.
-                    Kliknij(okno, Array.FindIndex(odkryte, Function(t) t <> odkryte(inna - 1)) + 1)
+                    ' Start while a wrong pair (inna, 1) waits to turn back: the old timer must not hide a new card.
+                    Kliknij(okno, 1)
                     okno.StartToolStripMenuItem.PerformClick()
                     Dim pierwsza = Szarosc(Karta(okno, 1).Image)
                     Kliknij(okno, 1)
