@@ -23,7 +23,7 @@ Public Class plansza
 
     Public Sub New()
         'Rysowanie planszy
-        Dim liczniki_foto As Integer = 1
+        Dim licznik_foto As Integer = 1
         Dim pan As New Panel
         For i = 0 To 3
             For j = 0 To 4
@@ -39,12 +39,12 @@ Public Class plansza
                 przycisk(5 * i + (j + 1)).BackColor = Color.Black
                 przycisk(5 * i + (j + 1)).ForeColor = Color.Black
 
-                przycisk(5 * i + (j + 1)).Image = Image.FromFile(sciezka + "/fot_" + liczniki_foto.ToString + ".jpg")
+                przycisk(5 * i + (j + 1)).Image = Image.FromFile(sciezka + "/fot_" + licznik_foto.ToString + ".jpg")
                 Form1.Controls.Add(przycisk(5 * i + (j + 1)))
                 AddHandler przycisk(5 * i + (j + 1)).Click, AddressOf Me.klik
                 If i = 3 And j = 4 Then Exit For
-                liczniki_foto += 1
-                If liczniki_foto > 10 Then liczniki_foto = 1
+                licznik_foto += 1
+                If licznik_foto > 10 Then licznik_foto = 1
             Next
         Next
         pan.Name = "pan1"
@@ -97,12 +97,12 @@ Public Class plansza
         End If
     End Sub
     Private Sub losuj()
-        Dim lczba As Integer
+        Dim liczba As Integer
         Dim graniczna As Integer
         Dim ii, jj As Integer
-        Dim poprawnosc_lczby As Boolean
+        Dim poprawnosc_liczby As Boolean
         graniczna = 19
-        poprawnosc_lczby = True
+        poprawnosc_liczby = True
         Randomize()
         ii = 0
 
@@ -113,22 +113,22 @@ Public Class plansza
 
         Do
             'dla kazdej z wygenerowanych liczb
-            lczba = Int(Rnd() * 20)
+            liczba = Int(Rnd() * 20)
 
             For jj = 0 To graniczna
-                If los(jj) = lczba Then
-                    poprawnosc_lczby = False
+                If los(jj) = liczba Then
+                    poprawnosc_liczby = False
                     Exit For
                 End If
             Next
 
-            If poprawnosc_lczby = True Then
-                los(ii) = lczba
+            If poprawnosc_liczby = True Then
+                los(ii) = liczba
                 ii += 1
             End If
 
             'ustaw flage
-            poprawnosc_lczby = True
+            poprawnosc_liczby = True
 
             If ii > 19 Then Exit Do
         Loop
