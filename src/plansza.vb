@@ -6,8 +6,8 @@ Public Class plansza
     ''' <summary>
     ''' This centres a 900x720 grid, e.g. width 1920 gives (1920-900)/2 = 510.
     ''' </summary>
-    Dim marginesx As Integer = Int(Screen.PrimaryScreen.WorkingArea.Width - 900) / 2
-    Dim marginesy As Integer = Int(Screen.PrimaryScreen.WorkingArea.Height - 720) / 2
+    Dim marginesx As Integer = (Screen.PrimaryScreen.WorkingArea.Width - 900) / 2
+    Dim marginesy As Integer = (Screen.PrimaryScreen.WorkingArea.Height - 720) / 2
     Dim los(0 To 20) As Integer
     Dim memfot(0 To 20) As Integer
     Dim memklik(0 To 2) As Integer
@@ -62,7 +62,6 @@ Public Class plansza
     End Sub
     Private Sub klik()
         Dim ii As Integer
-        Dim liczniki_klik = 0
         If czy_obrot = True Then
             For ii = 1 To 20
                 ' The handler takes no sender, so the clicked button is found by focus.
@@ -85,7 +84,6 @@ Public Class plansza
                                 ' visible until opoznienie runs.
                                 stanbut(memklik(0)) = False
                                 stanbut(memklik(1)) = False
-                            Else
                             End If
                             nrklik = 0
                         End If
